@@ -35,6 +35,7 @@ Friend Module Moromoro
         dialog.FileName = ""
         dialog.Filter = "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*"
         dialog.FilterIndex = 1
+        dialog.Title = "CSVファイルを選択してください"
         dialog.DefaultExt = "csv"
         dialog.RestoreDirectory = True
         If dialog.ShowDialog() = DialogResult.OK Then
