@@ -69,9 +69,9 @@ Public Class CheckTree
                 Case DriveType.CDRom
                     Return 0
                 Case DriveType.Fixed
-                    Return 5
+                    Return 3
                 Case DriveType.Network
-                    Return 7
+                    Return 5
                 Case DriveType.Removable
                     Return 2
                 Case Else

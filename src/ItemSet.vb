@@ -88,7 +88,7 @@ Friend Module ItemSet
                                      Try
                                          Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSours(0), vbTab, st2(0)}
                                          WriteTraceLog(Join(stServerPath, ""), False, ex)
-                                         errCnt += 1
+                                         Threading.Interlocked.Increment(errCnt)
                                      Catch exx As Exception
                                      End Try
                                  End Try
@@ -221,7 +221,7 @@ Friend Module ItemSet
                             Try
                                 Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSours(0), vbTab, st2(0)}
                                 WriteTraceLog(Join(stServerPath, ""), False, ex)
-                                errCnt += 1
+                                Threading.Interlocked.Increment(errCnt)
                             Catch exx As Exception
                             End Try
                         End Try
@@ -378,6 +378,7 @@ Friend Module ItemSet
                     Try
                         Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "ErrorCheck", vbTab, wkString}
                         WriteTraceLog(Join(stServerPath, ""), False, ex)
+                        errCnt += 1
                     Catch exx As Exception
                     End Try
                 End Try

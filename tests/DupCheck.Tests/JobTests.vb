@@ -92,6 +92,8 @@ Public Class JobTests
             Next
 
             Assert.Equal("A|A\B", ItemSet.karipath)
+            '固定ドライブは localdrive の画像（ilMain の3番）
+            Assert.Equal(3, tree.GetDriveIndex(New DriveInfo("/")))
         End Using
     End Sub
 
