@@ -75,12 +75,12 @@ Friend Module ItemSet
                                          If levCnt <= keyLength Then
                                              If numThrough = True Then
                                                  Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                                 DupCheckDir.Add(Dir)
-                                                 DupList.Add(i)
+                                                 dupCheckDir.Add(Dir)
+                                                 dupList.Add(i)
                                              ElseIf Not (levCnt <> 0 And stSours(2) = st2(2)) Then
                                                  Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                                 DupCheckDir.Add(Dir)
-                                                 DupList.Add(i)
+                                                 dupCheckDir.Add(Dir)
+                                                 dupList.Add(i)
                                              End If
                                          End If
                                      End If
@@ -93,7 +93,7 @@ Friend Module ItemSet
                                      End Try
                                  End Try
                              End Sub)
-                If DupCheckDir.Count <> 0 Then
+                If dupCheckDir.Count <> 0 Then
                     Dim fileList() As String
                     dupCnt += 1
                     ' With anotherMaster set, no file is opened, and date and size show "-".
@@ -114,9 +114,9 @@ Friend Module ItemSet
                             fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), "NoFile", "NoFile"}
                         End If
                     End If
-                    DupCheckList.Add(fileList)
-                    For i As Integer = 0 To DupCheckDir.Count - 1
-                        Dim stCopyTo() As String = CType(DupCheckDir.Item(i), String())
+                    dupCheckList.Add(fileList)
+                    For i As Integer = 0 To dupCheckDir.Count - 1
+                        Dim stCopyTo() As String = CType(dupCheckDir.Item(i), String())
                         If anotherMaster = True Then
                             fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "-", "-"}
                         Else
@@ -129,19 +129,19 @@ Friend Module ItemSet
                                 fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "NoFile", "NoFile"}
                             End If
                         End If
-                        DupCheckList.Add(fileList)
+                        dupCheckList.Add(fileList)
                     Next
                 End If
                 ' Parallel.For adds indices in any order. Sorting and then removing from the
                 ' highest index down keeps the remaining indices valid during RemoveAt.
                 dupList.Sort()
-                For cntUp As Integer = DupList.Count - 1 To 0 Step -1
-                    endKey = CType(DupList.Item(cntUp), Integer)
+                For cntUp As Integer = dupList.Count - 1 To 0 Step -1
+                    endKey = CType(dupList.Item(cntUp), Integer)
                     masterDir.RemoveAt(endKey)
                 Next
                 ' Counts the source plus every match as done, so stCnt never exceeds the starting
                 ' masterDir count.
-                stCnt += DupList.Count
+                stCnt += dupList.Count
                 FormInstance.Label6.Text = stCnt.ToString()
                 FormInstance.ProgressBar1.Value = stCnt
                 ' Lets the dialog repaint and handle cancel between passes. Cancelling leaves the
@@ -208,12 +208,12 @@ Friend Module ItemSet
                                 If levCnt <= keyLength Then
                                     If numThrough = True Then
                                         Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                        DupCheckDir.Add(Dir)
-                                        DupList.Add(i)
+                                        dupCheckDir.Add(Dir)
+                                        dupList.Add(i)
                                     ElseIf Not (levCnt <> 0 And stSours(2) = st2(2)) Then
                                         Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                        DupCheckDir.Add(Dir)
-                                        DupList.Add(i)
+                                        dupCheckDir.Add(Dir)
+                                        dupList.Add(i)
                                     End If
                                 End If
                             End If
@@ -226,7 +226,7 @@ Friend Module ItemSet
                             End Try
                         End Try
                     End Sub)
-                If DupCheckDir.Count <> 0 Then
+                If dupCheckDir.Count <> 0 Then
                     Dim fileList() As String
                     dupCnt += 1
                     ' The head row follows anotherMaster and the match rows below follow
@@ -244,9 +244,9 @@ Friend Module ItemSet
                             fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), "NoFile", "NoFile"}
                         End If
                     End If
-                    DupCheckList.Add(fileList)
-                    For i As Integer = 0 To DupCheckDir.Count - 1
-                        Dim stCopyTo() As String = CType(DupCheckDir.Item(i), String())
+                    dupCheckList.Add(fileList)
+                    For i As Integer = 0 To dupCheckDir.Count - 1
+                        Dim stCopyTo() As String = CType(dupCheckDir.Item(i), String())
                         If anotherAppend = True Then
                             fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "-", "-"}
                         Else
@@ -259,13 +259,13 @@ Friend Module ItemSet
                                 fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "NoFile", "NoFile"}
                             End If
                         End If
-                        DupCheckList.Add(fileList)
+                        dupCheckList.Add(fileList)
                     Next
                 End If
-                If DupList.Count <> 0 Then
+                If dupList.Count <> 0 Then
                     dupList.Sort()
-                    For cntUp As Integer = DupList.Count - 1 To 0 Step -1
-                        endKey = CType(DupList.Item(cntUp), Integer)
+                    For cntUp As Integer = dupList.Count - 1 To 0 Step -1
+                        endKey = CType(dupList.Item(cntUp), Integer)
                         appendDir.RemoveAt(endKey)
                     Next
                 End If
