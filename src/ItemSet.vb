@@ -46,7 +46,7 @@ Friend Module ItemSet
             ' later one. Entries hold the full path, the normalized key and the key without
             ' digits.
             Do While masterDir.Count > 1
-                Dim stSours() As String = CType(masterDir.Item(0), String())
+                Dim stSource() As String = CType(masterDir.Item(0), String())
                 dupCheckDir.Clear()
                 dupList.Clear()
                 ' Index 0 is the current source. Adding it here makes the removal below drop it
@@ -58,9 +58,9 @@ Friend Module ItemSet
                              Sub(i As Integer)
                                  Dim st2() As String = CType(masterDir.Item(i), String())
                                  Try
-                                     If stSours(0) <> st2(0) Then
+                                     If stSource(0) <> st2(0) Then
                                          Dim levCnt As Integer
-                                         If stSours(1) = st2(1) Then
+                                         If stSource(1) = st2(1) Then
                                              levCnt = 0
                                          Else
                                              ' With keyLength 0 only identical keys qualify, so 99
@@ -69,7 +69,7 @@ Friend Module ItemSet
                                              If keyLength = 0 Then
                                                  levCnt = 99
                                              Else
-                                                 levCnt = LDCheck(stSours(1), st2(1))
+                                                 levCnt = LDCheck(stSource(1), st2(1))
                                              End If
                                          End If
                                          If levCnt <= keyLength Then
@@ -77,7 +77,7 @@ Friend Module ItemSet
                                                  Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
                                                  dupCheckDir.Add(Dir)
                                                  dupList.Add(i)
-                                             ElseIf Not (levCnt <> 0 And stSours(2) = st2(2)) Then
+                                             ElseIf Not (levCnt <> 0 And stSource(2) = st2(2)) Then
                                                  Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
                                                  dupCheckDir.Add(Dir)
                                                  dupList.Add(i)
@@ -86,7 +86,7 @@ Friend Module ItemSet
                                      End If
                                  Catch ex As Exception
                                      Try
-                                         Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSours(0), vbTab, st2(0)}
+                                         Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSource(0), vbTab, st2(0)}
                                          WriteTraceLog(Join(stServerPath, ""), False, ex)
                                          Threading.Interlocked.Increment(errCnt)
                                      Catch exx As Exception
@@ -99,19 +99,19 @@ Friend Module ItemSet
                     ' With anotherMaster set, no file is opened, and date and size show "-".
                     If anotherMaster = True Then
                         '※これだと最後に同名がない場合はマスター側に同名を表示させません。
-                        fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), "-", "-"}
+                        fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "-", "-"}
                     Else
                         ' The file may have been moved or deleted since it was listed. Such rows
                         ' show "NoFile" instead of failing.
-                        If File.Exists(stSours(0)) = True Then
-                            Dim HogeFileInfo As New FileInfo(stSours(0))
+                        If File.Exists(stSource(0)) = True Then
+                            Dim HogeFileInfo As New FileInfo(stSource(0))
                             Dim srcFileSize As Long = HogeFileInfo.Length
                             ' Size is whole kilobytes rounded down. For example, 1,536,000 bytes
                             ' gives "1,500 KB", and anything under 1024 bytes gives "0 KB".
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), HogeFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
+                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), HogeFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
                             HogeFileInfo = Nothing
                         Else
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), "NoFile", "NoFile"}
+                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "NoFile", "NoFile"}
                         End If
                     End If
                     dupCheckList.Add(fileList)
@@ -185,7 +185,7 @@ Friend Module ItemSet
             'カウントアップ用
             dupCheckList.Clear()
             For masterCnt As Integer = 0 To masterDir.Count - 1
-                Dim stSours() As String = CType(masterDir.Item(masterCnt), String())
+                Dim stSource() As String = CType(masterDir.Item(masterCnt), String())
                 dupCheckDir.Clear()
                 dupList.Clear()
                 Dim time As DateTime = DateAndTime.Now
@@ -194,15 +194,15 @@ Friend Module ItemSet
                         Dim st2() As String = CType(appendDir.Item(i), String())
                         Try
                             ' Keeps a file listed in both sets from matching itself.
-                            If stSours(0) <> st2(0) Then
+                            If stSource(0) <> st2(0) Then
                                 Dim levCnt As Integer
-                                If stSours(1) = st2(1) Then
+                                If stSource(1) = st2(1) Then
                                     levCnt = 0
                                 Else
                                     If keyLength = 0 Then
                                         levCnt = 99
                                     Else
-                                        levCnt = LDCheck(stSours(1), st2(1))
+                                        levCnt = LDCheck(stSource(1), st2(1))
                                     End If
                                 End If
                                 If levCnt <= keyLength Then
@@ -210,7 +210,7 @@ Friend Module ItemSet
                                         Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
                                         dupCheckDir.Add(Dir)
                                         dupList.Add(i)
-                                    ElseIf Not (levCnt <> 0 And stSours(2) = st2(2)) Then
+                                    ElseIf Not (levCnt <> 0 And stSource(2) = st2(2)) Then
                                         Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
                                         dupCheckDir.Add(Dir)
                                         dupList.Add(i)
@@ -219,7 +219,7 @@ Friend Module ItemSet
                             End If
                         Catch ex As Exception
                             Try
-                                Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSours(0), vbTab, st2(0)}
+                                Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSource(0), vbTab, st2(0)}
                                 WriteTraceLog(Join(stServerPath, ""), False, ex)
                                 Threading.Interlocked.Increment(errCnt)
                             Catch exx As Exception
@@ -233,15 +233,15 @@ Friend Module ItemSet
                     ' anotherAppend, since they come from different sets.
                     If anotherMaster = True Then
                         '※これだと最後に同名がない場合はマスター側に同名を表示させません。
-                        fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), "-", "-"}
+                        fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "-", "-"}
                     Else
-                        If File.Exists(stSours(0)) = True Then
-                            Dim HogeFileInfo As New FileInfo(stSours(0))
+                        If File.Exists(stSource(0)) = True Then
+                            Dim HogeFileInfo As New FileInfo(stSource(0))
                             Dim srcFileSize As Long = HogeFileInfo.Length
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), HogeFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
+                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), HogeFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
                             HogeFileInfo = Nothing
                         Else
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSours(0))), (System.IO.Path.GetFileName(stSours(0))), "NoFile", "NoFile"}
+                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "NoFile", "NoFile"}
                         End If
                     End If
                     dupCheckList.Add(fileList)
