@@ -74,12 +74,12 @@ Friend Module ItemSet
                                          End If
                                          If levCnt <= keyLength Then
                                              If numThrough = True Then
-                                                 Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                                 dupCheckDir.Add(Dir)
+                                                 Dim stMatch() As String = New String() {levCnt.ToString(), st2(0)}
+                                                 dupCheckDir.Add(stMatch)
                                                  dupList.Add(i)
                                              ElseIf Not (levCnt <> 0 And stSource(2) = st2(2)) Then
-                                                 Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                                 dupCheckDir.Add(Dir)
+                                                 Dim stMatch() As String = New String() {levCnt.ToString(), st2(0)}
+                                                 dupCheckDir.Add(stMatch)
                                                  dupList.Add(i)
                                              End If
                                          End If
@@ -104,29 +104,29 @@ Friend Module ItemSet
                         ' The file may have been moved or deleted since it was listed. Such rows
                         ' show "NoFile" instead of failing.
                         If File.Exists(stSource(0)) = True Then
-                            Dim HogeFileInfo As New FileInfo(stSource(0))
-                            Dim srcFileSize As Long = HogeFileInfo.Length
+                            Dim srcFileInfo As New FileInfo(stSource(0))
+                            Dim srcFileSize As Long = srcFileInfo.Length
                             ' Size is whole kilobytes rounded down. For example, 1,536,000 bytes
                             ' gives "1,500 KB", and anything under 1024 bytes gives "0 KB".
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), HogeFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
-                            HogeFileInfo = Nothing
+                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), srcFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
+                            srcFileInfo = Nothing
                         Else
                             fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "NoFile", "NoFile"}
                         End If
                     End If
                     dupCheckList.Add(fileList)
                     For i As Integer = 0 To dupCheckDir.Count - 1
-                        Dim stCopyTo() As String = CType(dupCheckDir.Item(i), String())
+                        Dim stMatch() As String = CType(dupCheckDir.Item(i), String())
                         If anotherMaster = True Then
-                            fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "-", "-"}
+                            fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "-", "-"}
                         Else
-                            If File.Exists(stCopyTo(1)) = True Then
-                                Dim HogeFileInfo2 As New FileInfo(stCopyTo(1))
-                                Dim srcFileSize As Long = HogeFileInfo2.Length
-                                fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), HogeFileInfo2.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
-                                HogeFileInfo2 = Nothing
+                            If File.Exists(stMatch(1)) = True Then
+                                Dim matchFileInfo As New FileInfo(stMatch(1))
+                                Dim matchFileSize As Long = matchFileInfo.Length
+                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), matchFileInfo.LastWriteTime.ToString(), Format(matchFileSize \ 1024, "#,0") & " KB"}
+                                matchFileInfo = Nothing
                             Else
-                                fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "NoFile", "NoFile"}
+                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "NoFile", "NoFile"}
                             End If
                         End If
                         dupCheckList.Add(fileList)
@@ -207,12 +207,12 @@ Friend Module ItemSet
                                 End If
                                 If levCnt <= keyLength Then
                                     If numThrough = True Then
-                                        Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                        dupCheckDir.Add(Dir)
+                                        Dim stMatch() As String = New String() {levCnt.ToString(), st2(0)}
+                                        dupCheckDir.Add(stMatch)
                                         dupList.Add(i)
                                     ElseIf Not (levCnt <> 0 And stSource(2) = st2(2)) Then
-                                        Dim Dir() As String = New String() {levCnt.ToString(), (st2(0))}
-                                        dupCheckDir.Add(Dir)
+                                        Dim stMatch() As String = New String() {levCnt.ToString(), st2(0)}
+                                        dupCheckDir.Add(stMatch)
                                         dupList.Add(i)
                                     End If
                                 End If
@@ -236,27 +236,27 @@ Friend Module ItemSet
                         fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "-", "-"}
                     Else
                         If File.Exists(stSource(0)) = True Then
-                            Dim HogeFileInfo As New FileInfo(stSource(0))
-                            Dim srcFileSize As Long = HogeFileInfo.Length
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), HogeFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
-                            HogeFileInfo = Nothing
+                            Dim srcFileInfo As New FileInfo(stSource(0))
+                            Dim srcFileSize As Long = srcFileInfo.Length
+                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), srcFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
+                            srcFileInfo = Nothing
                         Else
                             fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "NoFile", "NoFile"}
                         End If
                     End If
                     dupCheckList.Add(fileList)
                     For i As Integer = 0 To dupCheckDir.Count - 1
-                        Dim stCopyTo() As String = CType(dupCheckDir.Item(i), String())
+                        Dim stMatch() As String = CType(dupCheckDir.Item(i), String())
                         If anotherAppend = True Then
-                            fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "-", "-"}
+                            fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "-", "-"}
                         Else
-                            If File.Exists(stCopyTo(1)) = True Then
-                                Dim HogeFileInfo2 As New FileInfo(stCopyTo(1))
-                                Dim srcFileSize As Long = HogeFileInfo2.Length
-                                fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), HogeFileInfo2.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
-                                HogeFileInfo2 = Nothing
+                            If File.Exists(stMatch(1)) = True Then
+                                Dim matchFileInfo As New FileInfo(stMatch(1))
+                                Dim matchFileSize As Long = matchFileInfo.Length
+                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), matchFileInfo.LastWriteTime.ToString(), Format(matchFileSize \ 1024, "#,0") & " KB"}
+                                matchFileInfo = Nothing
                             Else
-                                fileList = New String() {dupCnt.ToString(), (stCopyTo(0)), (System.IO.Path.GetDirectoryName(stCopyTo(1))), (System.IO.Path.GetFileName(stCopyTo(1))), "NoFile", "NoFile"}
+                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "NoFile", "NoFile"}
                             End If
                         End If
                         dupCheckList.Add(fileList)
