@@ -86,8 +86,8 @@ Friend Module ItemSet
                                      End If
                                  Catch ex As Exception
                                      Try
-                                         Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSource(0), vbTab, st2(0)}
-                                         WriteTraceLog(Join(stServerPath, ""), False, ex)
+                                         Dim stLogMessage() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSource(0), vbTab, st2(0)}
+                                         WriteTraceLog(Join(stLogMessage, ""), False, ex)
                                          Threading.Interlocked.Increment(errCnt)
                                      Catch exx As Exception
                                      End Try
@@ -219,8 +219,8 @@ Friend Module ItemSet
                             End If
                         Catch ex As Exception
                             Try
-                                Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSource(0), vbTab, st2(0)}
-                                WriteTraceLog(Join(stServerPath, ""), False, ex)
+                                Dim stLogMessage() As String = New String() {stClassName, ".", stMethodName, vbTab, "Error Check", vbTab, stSource(0), vbTab, st2(0)}
+                                WriteTraceLog(Join(stLogMessage, ""), False, ex)
                                 Threading.Interlocked.Increment(errCnt)
                             Catch exx As Exception
                             End Try
@@ -295,19 +295,19 @@ Friend Module ItemSet
             ' Files are added in parallel, so their order in tempWork varies between runs, and so
             ' does which file heads a group.
             Parallel.ForEach(Directory.GetFiles(stSourcePath),
-                Sub(stCopyFrom As String)
+                Sub(stFilePath As String)
                     Try
-                        tempWork.Add(stCopyFrom)
+                        tempWork.Add(stFilePath)
                     Catch ex As Exception
-                        Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "ErrorCheck", vbTab, stCopyFrom}
-                        WriteTraceLog(Join(stServerPath, ""), False, ex)
+                        Dim stLogMessage() As String = New String() {stClassName, ".", stMethodName, vbTab, "ErrorCheck", vbTab, stFilePath}
+                        WriteTraceLog(Join(stLogMessage, ""), False, ex)
                     End Try
                 End Sub)
             If subCheck = True Then
                 ' An error listing a folder, such as denied access, is rethrown and ends the whole
                 ' scan.
-                For Each stSouDir As String In Directory.GetDirectories(stSourcePath)
-                    DupDirFileCheck(stSouDir)
+                For Each stSubDir As String In Directory.GetDirectories(stSourcePath)
+                    DupDirFileCheck(stSubDir)
                 Next
             End If
         Catch ex As Exception
@@ -376,8 +376,8 @@ Friend Module ItemSet
                     End If
                 Catch ex As Exception
                     Try
-                        Dim stServerPath() As String = New String() {stClassName, ".", stMethodName, vbTab, "ErrorCheck", vbTab, wkString}
-                        WriteTraceLog(Join(stServerPath, ""), False, ex)
+                        Dim stLogMessage() As String = New String() {stClassName, ".", stMethodName, vbTab, "ErrorCheck", vbTab, wkString}
+                        WriteTraceLog(Join(stLogMessage, ""), False, ex)
                         errCnt += 1
                     Catch exx As Exception
                     End Try
