@@ -53,7 +53,6 @@ Friend Module ItemSet
                 ' together with its matches, so the loop always shrinks and each file lands in at
                 ' most one group.
                 dupList.Add(0)
-                Dim time As DateTime = DateAndTime.Now
                 Parallel.For(1, masterDir.Count, _
                              Sub(i As Integer)
                                  Dim st2() As String = CType(masterDir.Item(i), String())
@@ -188,7 +187,6 @@ Friend Module ItemSet
                 Dim stSource() As String = CType(masterDir.Item(masterCnt), String())
                 dupCheckDir.Clear()
                 dupList.Clear()
-                Dim time As DateTime = DateAndTime.Now
                 Parallel.For(0, appendDir.Count,
                     Sub(i As Integer)
                         Dim st2() As String = CType(appendDir.Item(i), String())
