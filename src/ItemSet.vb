@@ -98,7 +98,7 @@ Friend Module ItemSet
                     ' With anotherMaster set, no file is opened, and date and size show "-".
                     If anotherMaster = True Then
                         '※これだと最後に同名がない場合はマスター側に同名を表示させません。
-                        fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "-", "-"}
+                        fileList = New String() {dupCnt.ToString(), "-", System.IO.Path.GetDirectoryName(stSource(0)), System.IO.Path.GetFileName(stSource(0)), "-", "-"}
                     Else
                         ' The file may have been moved or deleted since it was listed. Such rows
                         ' show "NoFile" instead of failing.
@@ -107,25 +107,25 @@ Friend Module ItemSet
                             Dim srcFileSize As Long = srcFileInfo.Length
                             ' Size is whole kilobytes rounded down. For example, 1,536,000 bytes
                             ' gives "1,500 KB", and anything under 1024 bytes gives "0 KB".
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), srcFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
+                            fileList = New String() {dupCnt.ToString(), "-", System.IO.Path.GetDirectoryName(stSource(0)), System.IO.Path.GetFileName(stSource(0)), srcFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
                             srcFileInfo = Nothing
                         Else
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "NoFile", "NoFile"}
+                            fileList = New String() {dupCnt.ToString(), "-", System.IO.Path.GetDirectoryName(stSource(0)), System.IO.Path.GetFileName(stSource(0)), "NoFile", "NoFile"}
                         End If
                     End If
                     dupCheckList.Add(fileList)
                     For i As Integer = 0 To dupCheckDir.Count - 1
                         Dim stMatch() As String = CType(dupCheckDir.Item(i), String())
                         If anotherMaster = True Then
-                            fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "-", "-"}
+                            fileList = New String() {dupCnt.ToString(), stMatch(0), System.IO.Path.GetDirectoryName(stMatch(1)), System.IO.Path.GetFileName(stMatch(1)), "-", "-"}
                         Else
                             If File.Exists(stMatch(1)) = True Then
                                 Dim matchFileInfo As New FileInfo(stMatch(1))
                                 Dim matchFileSize As Long = matchFileInfo.Length
-                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), matchFileInfo.LastWriteTime.ToString(), Format(matchFileSize \ 1024, "#,0") & " KB"}
+                                fileList = New String() {dupCnt.ToString(), stMatch(0), System.IO.Path.GetDirectoryName(stMatch(1)), System.IO.Path.GetFileName(stMatch(1)), matchFileInfo.LastWriteTime.ToString(), Format(matchFileSize \ 1024, "#,0") & " KB"}
                                 matchFileInfo = Nothing
                             Else
-                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "NoFile", "NoFile"}
+                                fileList = New String() {dupCnt.ToString(), stMatch(0), System.IO.Path.GetDirectoryName(stMatch(1)), System.IO.Path.GetFileName(stMatch(1)), "NoFile", "NoFile"}
                             End If
                         End If
                         dupCheckList.Add(fileList)
@@ -231,30 +231,30 @@ Friend Module ItemSet
                     ' anotherAppend, since they come from different sets.
                     If anotherMaster = True Then
                         '※これだと最後に同名がない場合はマスター側に同名を表示させません。
-                        fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "-", "-"}
+                        fileList = New String() {dupCnt.ToString(), "-", System.IO.Path.GetDirectoryName(stSource(0)), System.IO.Path.GetFileName(stSource(0)), "-", "-"}
                     Else
                         If File.Exists(stSource(0)) = True Then
                             Dim srcFileInfo As New FileInfo(stSource(0))
                             Dim srcFileSize As Long = srcFileInfo.Length
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), srcFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
+                            fileList = New String() {dupCnt.ToString(), "-", System.IO.Path.GetDirectoryName(stSource(0)), System.IO.Path.GetFileName(stSource(0)), srcFileInfo.LastWriteTime.ToString(), Format(srcFileSize \ 1024, "#,0") & " KB"}
                             srcFileInfo = Nothing
                         Else
-                            fileList = New String() {dupCnt.ToString(), "-", (System.IO.Path.GetDirectoryName(stSource(0))), (System.IO.Path.GetFileName(stSource(0))), "NoFile", "NoFile"}
+                            fileList = New String() {dupCnt.ToString(), "-", System.IO.Path.GetDirectoryName(stSource(0)), System.IO.Path.GetFileName(stSource(0)), "NoFile", "NoFile"}
                         End If
                     End If
                     dupCheckList.Add(fileList)
                     For i As Integer = 0 To dupCheckDir.Count - 1
                         Dim stMatch() As String = CType(dupCheckDir.Item(i), String())
                         If anotherAppend = True Then
-                            fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "-", "-"}
+                            fileList = New String() {dupCnt.ToString(), stMatch(0), System.IO.Path.GetDirectoryName(stMatch(1)), System.IO.Path.GetFileName(stMatch(1)), "-", "-"}
                         Else
                             If File.Exists(stMatch(1)) = True Then
                                 Dim matchFileInfo As New FileInfo(stMatch(1))
                                 Dim matchFileSize As Long = matchFileInfo.Length
-                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), matchFileInfo.LastWriteTime.ToString(), Format(matchFileSize \ 1024, "#,0") & " KB"}
+                                fileList = New String() {dupCnt.ToString(), stMatch(0), System.IO.Path.GetDirectoryName(stMatch(1)), System.IO.Path.GetFileName(stMatch(1)), matchFileInfo.LastWriteTime.ToString(), Format(matchFileSize \ 1024, "#,0") & " KB"}
                                 matchFileInfo = Nothing
                             Else
-                                fileList = New String() {dupCnt.ToString(), (stMatch(0)), (System.IO.Path.GetDirectoryName(stMatch(1))), (System.IO.Path.GetFileName(stMatch(1))), "NoFile", "NoFile"}
+                                fileList = New String() {dupCnt.ToString(), stMatch(0), System.IO.Path.GetDirectoryName(stMatch(1)), System.IO.Path.GetFileName(stMatch(1)), "NoFile", "NoFile"}
                             End If
                         End If
                         dupCheckList.Add(fileList)
