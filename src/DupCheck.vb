@@ -460,7 +460,7 @@ Public Class DupCheck
     ''' <summary>
     ''' The history below is saved whether or not the close is cancelled.
     ''' </summary>
-    Private Sub Form1_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub DupCheck_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         '処理終了確認メッセージ
         If System.Windows.Forms.MessageBox.Show("処理を終了します。よろしいですか？", "", System.Windows.Forms.MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
