@@ -226,7 +226,7 @@ Public Class DupCheck
                                 ' A trailing "\" is added before the prefix test so that "C:\a"
                                 ' matches "C:\a\b" but not the sibling "C:\ab". tempStr1 keeps the
                                 ' added "\" for the rest of this inner loop.
-                                If Not (CStr(Strings.Right(tempStr1, 1)) = "\") Then tempStr1 &= "\"   '末尾が"\"でなければ"\"を追加
+                                If Not (Strings.Right(tempStr1, 1) = "\") Then tempStr1 &= "\"   '末尾が"\"でなければ"\"を追加
                                 If tempStr1 = Strings.Left(tempStr2, tempStr1.Length) Then tempList1.Add(j)
                             End If
                         Next
@@ -318,7 +318,7 @@ Public Class DupCheck
                                 If tempStr5 = tempStr6 Then
                                     tempList2.Add(t)
                                 ElseIf tempStr5.Length < tempStr6.Length Then   '作業内比較元が比較先より短い長さの場合
-                                    If Not (CStr(Strings.Right(tempStr5, 1)) = "\") Then tempStr5 &= "\"   '末尾が"\"でなければ"\"を追加
+                                    If Not (Strings.Right(tempStr5, 1) = "\") Then tempStr5 &= "\"   '末尾が"\"でなければ"\"を追加
                                     If tempStr5 = Strings.Left(tempStr6, tempStr5.Length) Then tempList2.Add(t)
                                 End If
                             Next
@@ -617,7 +617,7 @@ Public Class DupCheck
                             If tempStr2 = tempStr3 Then
                                 tempList2.Add(j)
                             ElseIf tempStr2.Length < tempStr3.Length Then   'マスター内比較元が比較先より短い長さの場合
-                                If Not (CStr(Strings.Right(tempStr2, 1)) = "\") Then tempStr2 &= "\"   '末尾が"\"でなければ"\"を追加
+                                If Not (Strings.Right(tempStr2, 1) = "\") Then tempStr2 &= "\"   '末尾が"\"でなければ"\"を追加
                                 If tempStr2 = Strings.Left(tempStr3, tempStr2.Length) Then tempList2.Add(j)
                             End If
                         Next
