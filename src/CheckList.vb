@@ -27,7 +27,7 @@ Public Class CheckList
 
 
     '処理中にフォームが中間に移動しUIロックが外れることがあるのでリスト確定後に動作を抑止
-    Private Sub CheckList_shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub CheckList_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
 
 
         ListView1.ContextMenuStrip = Me.ContextMenuStrip1
@@ -94,12 +94,10 @@ Public Class CheckList
             '閾値0のファイルのチェック状態を切り替える
             For i As Integer = ListView1.Items.Count - 1 To 0 Step -1
 
-                Item = New ListViewItem
-
                 Item = ListView1.Items(i)
                 ' This is a text comparison with "0", so a score written as "0.0" or with spaces
                 ' is not matched.
-                If Item.SubItems.Item(1).Text = 0.ToString Then
+                If Item.SubItems.Item(1).Text = "0" Then
                     ListView1.Items(i).Checked = CheckBox2.Checked
                 End If
 
@@ -149,8 +147,6 @@ Public Class CheckList
             '削除するファイルを発行する
 
             For i As Integer = ListView1.Items.Count - 1 To 0 Step -1
-
-                Item = New ListViewItem
 
                 If ListView1.Items(i).Checked Then
 
